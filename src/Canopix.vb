@@ -28,7 +28,7 @@ Public Class Canopix
         If cla.Count > 0 Then
             If My.Computer.FileSystem.DirectoryExists(cla(0)) Then dir = cla(0)
         End If
-        If Strings.Right(dir, 1) <> "\" Then dir = dir & "\"
+        If Strings.Right(dir, 1) <> System.IO.Path.DirectorySeparatorChar Then dir = dir & System.IO.Path.DirectorySeparatorChar
 
         Dim type As String
         If selvertic.Checked Then
