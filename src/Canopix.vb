@@ -51,8 +51,8 @@ Public Class Canopix
         Dim Cveg As Color = btnveg.BackColor
         Dim Csol As Color = btnsol.BackColor
         Dim rndClr As New Random
-        Dim rect As New Rectangle(0, 0, img.Width, img.Height)
-        Dim imgdep As New Bitmap(img.Width, img.Height)
+        Dim rect As New Rectangle(0, 0, taille, taille)
+        Dim imgdep As New Bitmap(taille, taille)
         Dim imgfin As Bitmap
         For k = 1 To n
             For ydak = 0 To taille - 1
