@@ -127,6 +127,7 @@ Public Class Canopix
 
             imgfin.Save(dir & type _
                 & Chr(k + 96) & ".png")
+            imgfin.Dispose()
             Application.DoEvents()
         Next
         btngen.Enabled = True
