@@ -30,23 +30,23 @@ Public Class Canopix
         End If
         If Strings.Right(dir, 1) <> System.IO.Path.DirectorySeparatorChar Then dir = dir & System.IO.Path.DirectorySeparatorChar
 
-        Dim type As String
+        Dim nom As String
         If selvertic.Checked Then
-            type = "V"
+            nom = "V"
         Else
-            type = "N"
+            nom = "N"
         End If
         ' Example: vertical, slope 0, LAI 1, angle 56 gives "V001056"; "00" is only a minimum
         ' width, so an LAI of 10 or more adds a digit.
-        type = type & Format(pente, "00") & Format(isf * 10, "00") _
+        nom = nom & Format(pente, "00") & Format(isf * 10, "00") _
             & Format(alpha, "00")
 
-        Dim azimin, penrad, azimax, inclin, bcBel, pourcent As Single
-        Dim Belmax As Single = taille / 2
+        Dim azimut, penrad, azipente, inclin, proj, pourcent As Single
+        Dim rayon As Single = taille / 2
         ' For 625 px the centre is pixel 312; for even sizes it falls between the two middle
         ' pixels.
-        Dim ydem As Single = Belmax - 0.5
-        Dim xdem As Single = Belmax - 0.5
+        Dim ycentre As Single = rayon - 0.5
+        Dim xcentre As Single = rayon - 0.5
         Dim Cciel As Color = btnciel.BackColor
         Dim Cveg As Color = btnveg.BackColor
         Dim Csol As Color = btnsol.BackColor
@@ -55,47 +55,47 @@ Public Class Canopix
         Dim imgdep As New Bitmap(taille, taille)
         Dim imgfin As Bitmap
         For k = 1 To n
-            For ydak = 0 To taille - 1
-                Dim teta As Single = ydak - ydem
-                For xdak = 0 To taille - 1
-                    Dim theta As Single = xdak - xdem
+            For y = 0 To taille - 1
+                Dim dy As Single = y - ycentre
+                For x = 0 To taille - 1
+                    Dim dx As Single = x - xcentre
 
-                    Dim rtheta As Single = Math.Sqrt( _
-                        theta ^ 2 + teta ^ 2) / Belmax
-                    If rtheta < 1 Then
+                    Dim rayonrel As Single = Math.Sqrt( _
+                        dx ^ 2 + dy ^ 2) / rayon
+                    If rayonrel < 1 Then
                         ' Radius maps linearly to zenith angle, so half the radius is 45°.
-                        Dim dist As Single = (Math.PI / 2) * rtheta
+                        Dim zenith As Single = (Math.PI / 2) * rayonrel
                         penrad = Radians(pente)
                         If pente > 0 Then
-                            azimax = Math.PI / 2
-                            ' Handled apart so theta / teta never divides by zero.
-                            If teta = 0 Then
-                                If theta < 0 Then
-                                    azimin = Math.PI / 2
+                            azipente = Math.PI / 2
+                            ' Handled apart so dx / dy never divides by zero.
+                            If dy = 0 Then
+                                If dx < 0 Then
+                                    azimut = Math.PI / 2
                                 Else
-                                    azimin = -Math.PI / 2
+                                    azimut = -Math.PI / 2
                                 End If
-                            ElseIf teta < 0 Then
-                                azimin = Math.Atan(theta / teta)
+                            ElseIf dy < 0 Then
+                                azimut = Math.Atan(dx / dy)
                             Else
-                                azimin = Math.Atan(theta / teta) + Math.PI
+                                azimut = Math.Atan(dx / dy) + Math.PI
                             End If
-                            azimin = azimin + azimax
+                            azimut = azimut + azipente
                             inclin = RotInclin( _
-                                dist, penrad, azimin)
+                                zenith, penrad, azimut)
                         Else
-                            inclin = dist
+                            inclin = zenith
                         End If
 
                         If selvertic.Checked Then
                             'vue verticale
-                            bcBel = Projection(dist, eladp)
+                            proj = Projection(zenith, eladp)
                             ' At or below the horizon the pixel is soil; -1 is the marker read
                             ' below.
                             If inclin < (Math.PI / 2) Then
                                 ' Gap fraction; the pixel is sky with this probability.
                                 pourcent = Math.Exp( _
-                                    (-1) * bcBel * isf _
+                                    (-1) * proj * isf _
                                     * Math.Cos(penrad) _
                                     / Math.Cos(inclin))
                             Else
@@ -103,20 +103,20 @@ Public Class Canopix
                             End If
                         Else
                             'vue normale
-                            bcBel = Math.Abs(Projection( _
+                            proj = Math.Abs(Projection( _
                                 inclin, eladp))
                             pourcent = Math.Exp( _
-                                (-1) * bcBel * isf _
+                                (-1) * proj * isf _
                                 * Math.Cos(penrad) _
-                                / Math.Cos(Math.Abs(dist)))
+                                / Math.Cos(Math.Abs(zenith)))
                         End If
 
                         If pourcent < 0 Then
-                            imgdep.SetPixel(xdak, ydak, Csol)
+                            imgdep.SetPixel(x, y, Csol)
                         ElseIf pourcent > rndClr.NextDouble() Then
-                            imgdep.SetPixel(xdak, ydak, Cciel)
+                            imgdep.SetPixel(x, y, Cciel)
                         Else
-                            imgdep.SetPixel(xdak, ydak, Cveg)
+                            imgdep.SetPixel(x, y, Cveg)
                         End If
                     End If
                 Next
@@ -125,7 +125,7 @@ Public Class Canopix
             imgfin = imgdep.Clone(rect, _
                 Drawing.Imaging.PixelFormat.Format8bppIndexed)
 
-            imgfin.Save(dir & type _
+            imgfin.Save(dir & nom _
                 & Chr(k + 96) & ".png")
             imgfin.Dispose()
             Application.DoEvents()
