@@ -151,11 +151,8 @@ Public Class Canopix
         Dim FI, BP As Single
         'BP = facteur de prise en compte du Bouchage entre plants
         If x > 1 Then
-            Dim s As Single = Math.Sqrt(1 - 1 / (x ^ 2))
+            Dim s As Double = Math.Sqrt(1 - 1 / (x ^ 2))
             BP = (x + Math.Log((1 + s) / (1 - s)) / (2 * x * s))
-            BP = (x + (Math.Log((1 + Math.Sqrt(1 - 1 / (x ^ 2))) _
-                / (1 - Math.Sqrt(1 - 1 / (x ^ 2))))) _
-                / (2 * x * (Math.Sqrt(1 - 1 / (x ^ 2)))))
         ElseIf x < 1 Then
             If x > 0 Then
                 FI = Math.Atan(Math.Sqrt(1 - x ^ 2) _
