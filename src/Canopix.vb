@@ -3,7 +3,7 @@ Option Compare Text
 Public Class Canopix
     Dim n As Integer
     Dim taille As Integer
-    Dim isf, eladp, pente, alpha, pourcent As Single
+    Dim isf, eladp, pente, alpha As Single
     ''' <summary>
     ''' Starts True so the handlers that test it stay inert until ChgAngle first runs and clears it.
     ''' </summary>
